@@ -28,7 +28,7 @@ Public Class Form2
 
         Dim opendialognew As New OpenFileDialog
         opendialognew.Filter = "Text Files (*.txt)|*.txt|ALL FILES (*.*)|*.*"
-        opendialognew.Title = "Save File"
+        opendialognew.Title = "Open File"
         opendialognew.CheckPathExists = True
         opendialognew.ShowDialog(Me)
 
