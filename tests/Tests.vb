@@ -83,6 +83,16 @@ Module Tests
         Check(shown = "Version 1.01" & vbLf, "shown: " & shown)
     End Sub
 
+    Public Sub TextToSpeechHandsTheTextToEspeak()
+        File.WriteAllText(Path.Combine(Folder, "espeak-ng"), "#!/bin/sh" & vbLf & "cat > ""$0.heard""" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Folder, "espeak-ng")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim notepad = ShowNotepad("Hello there." & vbCrLf & "A second line, é.")
+        notepad.TextToSpeechToolStripMenuItem1.PerformClick()
+        Dim heard = File.ReadAllText(Path.Combine(Folder, "espeak-ng.heard"))
+        Check(heard = notepad.TextBox1.Text, "espeak-ng heard: " & heard)
+    End Sub
+
     Private Function ShowNotepad(ByVal text As String) As Form2
         My.Forms.Form2.Show()
         My.Forms.Form2.TextBox1.Text = text
