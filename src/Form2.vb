@@ -10,16 +10,14 @@ Public Class Form2
         savedialognew.Filter = "Text Files (*.txt)|*.txt|ALL FILES (*.*)|*.*"
         savedialognew.Title = "Save File"
         savedialognew.CheckPathExists = True
-        ' The dialog result is ignored; on cancel FileName stays empty, WriteAllText throws and
-        ' the Catch below drops it.
-        savedialognew.ShowDialog(Me)
+        If savedialognew.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
         Try
             ' False overwrites an existing file instead of appending.
             My.Computer.FileSystem.WriteAllText(savedialognew.FileName, TextBox1.Text, False)
 
         Catch ex As Exception
-
+            MsgBox("The file was not saved: " & ex.Message)
         End Try
 
     End Sub
@@ -30,17 +28,18 @@ Public Class Form2
         opendialognew.Filter = "Text Files (*.txt)|*.txt|ALL FILES (*.*)|*.*"
         opendialognew.Title = "Open File"
         opendialognew.CheckPathExists = True
-        opendialognew.ShowDialog(Me)
+        If opendialognew.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
-        ' From here every error is skipped: on cancel the empty path leaves obj_reader Nothing,
-        ' the read fails silently and the text box keeps its old text.
-        On Error Resume Next
+        ' A file that cannot be read says so, and the text box keeps its old text.
+        On Error GoTo NotOpened
         Dim obj_reader As New System.IO.StreamReader(opendialognew.FileName)
 
-        On Error Resume Next
+        On Error GoTo NotOpened
         TextBox1.Text = obj_reader.ReadToEnd
         obj_reader.Close()
-
+        Exit Sub
+NotOpened:
+        MsgBox("The file was not opened: " & Err.Description)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

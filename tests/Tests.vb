@@ -45,6 +45,10 @@ Module Tests
         Dim notepad = ShowNotepad("first line" & vbCrLf & "second line")
         Choose(notepad.SaveFileToolStripMenuItem, saved)
         Check(File.ReadAllText(saved) = notepad.TextBox1.Text, "the file holds the text box's text")
+        Using locked = File.Open(saved, FileMode.Open, FileAccess.Read, FileShare.None)
+            Dim shown = Choose(notepad.SaveFileToolStripMenuItem, saved)
+            Check(shown.Contains("The file was not saved: "), "a locked file says it was not saved: " & shown)
+        End Using
     End Sub
 
     Public Sub CancelledSaveShowsNoError()
