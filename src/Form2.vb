@@ -63,11 +63,11 @@ NotOpened:
     End Sub
 
     Private Sub TextToSpeechToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextToSpeechToolStripMenuItem1.Click
-        Dim sentence
+        Dim voice
         ' Late-bound COM object; Speak without flags returns only after reading ends, so the form
         ' waits.
-        sentence = CreateObject("sapi.spvoice")
-        sentence.Speak(TextBox1.Text)
+        voice = CreateObject("sapi.spvoice")
+        voice.Speak(TextBox1.Text)
     End Sub
 
     Private Sub VersionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionToolStripMenuItem.Click
