@@ -34,7 +34,6 @@ Public Class Form2
         On Error GoTo NotOpened
         Dim obj_reader As New System.IO.StreamReader(opendialognew.FileName)
 
-        On Error GoTo NotOpened
         TextBox1.Text = obj_reader.ReadToEnd
         obj_reader.Close()
         Exit Sub
